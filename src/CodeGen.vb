@@ -217,7 +217,7 @@ Class CodeGen
         GetBitBytePos = ChrW(RetByte)
     End Function
 
-    Public Function Code(codestr As String, InitValRndGen) As String
+    Public Function Code(codestr As String, InitValRndGen As Object) As String
         Dim CodeString As String
         Dim i As Integer
         Dim LenOfStr As Integer
@@ -251,7 +251,7 @@ Class CodeGen
         Next i
     End Function
 
-    Function Decode(codestr As String, InitValRndGen)
+    Function Decode(codestr As String, InitValRndGen As Object)
         Dim i As Integer
         Dim DeCodeString As String
         Dim Rndval() As Integer
