@@ -1,4 +1,4 @@
-Friend Class F_EnterRegCode
+Public Class F_EnterRegCode
 
     ''' <summary>
     ''' Only Activate sets this to True.

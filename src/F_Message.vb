@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports TORTERIO.TORTERIOTools
 Imports TORTERIO.RegUpdate.Registration
 
-Friend Class F_Message
+Public Class F_Message
 
     Const Reg_AppNum As String = "Applicationnumber"
     Const Reg_name As String = "Name"

@@ -30,7 +30,7 @@ Public Class HelperTests
 
     <Fact>
     Public Sub DownloadFernwartung_DecodesBase64_BadAddressFails()
-        Dim dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim dir As String = NewFolder()
         Dim source As String = Path.Combine(dir, "tool.b64")
         IO.File.WriteAllText(source, Convert.ToBase64String(Encoding.ASCII.GetBytes("tool")))
         Assert.True(Fernwartung.DownloadFernwartung(dir, "tool.exe", New Uri(source).AbsoluteUri))

@@ -6,7 +6,7 @@ Public Class RegistrationTests
 
     <Fact>
     Public Sub CheckCodeFromFile_WrongOrMissing_IsNotOK()
-        Dim dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
+        Dim dir As String = NewFolder()
         Dim file As String = Path.Combine(dir, "app.TORTERIOCod")
         IO.File.WriteAllText(file, "CODE:00 11 22 33 44 55 66 77 88 99 AA BB CC DD EE FF" & vbCrLf &
                              "Applicationnumber: 4711" & vbCrLf & "Name: FIRMA" & vbCrLf & "NR: 123" & vbCrLf & "NR: FIRMA" & vbCrLf & vbCrLf & "TESTCODE")
