@@ -67,3 +67,23 @@ Friend Module TestFiles
     Friend Const WrongCode As String = "00 11 22 33 44 55 66 77 88 99 AA BB CC DD EE FF"
 
 End Module
+
+Friend Module TestConfig
+
+    ''' <summary>
+    ''' Mono's settings provider reads the entry assembly's config, and the test host has none,
+    ''' so the library's settings are set here, once, from this project's App.config.
+    ''' </summary>
+    Private applied As Boolean = False
+
+    Friend Sub UseTestConfig()
+        If applied Then Return
+        applied = True
+        Dim section = CType(Configuration.ConfigurationManager.GetSection("applicationSettings/TORTERIO.RegUpdate.My.MySettings"), Configuration.ClientSettingsSection)
+        Dim settings = CType(GetType(TORTERIO.RegUpdate.FileHelper).Assembly.GetType("TORTERIO.RegUpdate.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        For Each setting As Configuration.SettingElement In section.Settings
+            settings(setting.Name) = setting.Value.ValueXml.InnerText
+        Next
+    End Sub
+
+End Module

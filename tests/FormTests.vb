@@ -4,6 +4,10 @@ Imports TORTERIO.RegUpdate.ErrorReporting
 
 Public Class FormTests
 
+    Public Sub New()
+        UseTestConfig()
+    End Sub
+
     Private Shared Function CodeFile() As String
         Return Path.Combine(NewFolder(), "app.TORTERIOCod")
     End Function

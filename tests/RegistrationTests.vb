@@ -4,6 +4,10 @@ Imports TORTERIO.RegUpdate
 
 Public Class RegistrationTests
 
+    Public Sub New()
+        UseTestConfig()
+    End Sub
+
     <Fact>
     Public Sub CheckCodeFromFile_WrongOrMissing_IsNotOK()
         Dim dir As String = NewFolder()
@@ -27,7 +31,7 @@ Public Class RegistrationTests
         Dim result() As String = Registration.Registration.TORTERIO_WebRegister("4711", "App", "1.0", "FIRMA", "MS", "HD", "Name", "", "user", "pc")
         Assert.Equal("ERROR", result(0))
         Assert.Equal("", result(1))
-        Assert.False(String.IsNullOrEmpty(result(2)))
+        Assert.Contains("ConnectFailure", result(2))
     End Sub
 
 End Class

@@ -52,7 +52,7 @@ Namespace ErrorReporting
                 wclient.UseDefaultCredentials = False
                 wclient.Credentials = New System.Net.NetworkCredential(My.Settings.as_UploadUser, My.Settings.as_UploadPwd)
                 ' UploadFile throws on network or HTTP failure, and nothing here catches it.
-                wclient.UploadFile("Https://reports.example/download/Berichtupload/" & FTPFileName, "PUT", ZipPath)
+                wclient.UploadFile(My.Settings.as_UploadUrl & FTPFileName, "PUT", ZipPath)
             End If
         End Sub
 

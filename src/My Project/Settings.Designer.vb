@@ -25,6 +25,14 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Https://reports.example/download/Berichtupload/")>
+        Public ReadOnly Property as_UploadUrl() As String
+            Get
+                Return CType(Me("as_UploadUrl"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("")>
         Public ReadOnly Property as_UploadUser() As String
             Get
