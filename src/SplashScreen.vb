@@ -28,6 +28,15 @@ Public Module SplashScreen
 	End Function
 	Public Sub ShowSplash(ByVal AppName As String, ByVal AppID As String, ByVal AppVer As String, Optional ByVal Registertext As String = "")
 		Try
+			tSplashForm = New FSplash
+			tSplashForm.lbl_TXT1.Text = AppName & " (" & AppID & ")" & vbCrLf & "Version " & AppVer
+			tSplashForm.lbl_TXT2.Text = Registertext
+			tSplashForm.Show()
+			tShowTime = 3
+			timShowSplash = New Timer With {.Interval = 1000}
+			AddHandler timShowSplash.Tick, Sub() SplashTimer()
+			AddHandler tSplashForm.FormClosed, Sub() timShowSplash.Stop()
+			timShowSplash.Start()
 		Catch ex As Exception
 			If tSplashForm IsNot Nothing Then
 				tSplashForm.Close()

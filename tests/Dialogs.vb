@@ -54,6 +54,15 @@ Friend Module Dialogs
         Return result
     End Function
 
+    ''' <summary>Handles the messages of the forms until done or until the seconds are over.</summary>
+    Friend Sub WaitUntil(done As Func(Of Boolean), Optional seconds As Integer = 10)
+        Dim until As DateTime = Now.AddSeconds(seconds)
+        Do Until done() OrElse Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
 End Module
 
 Friend Module TestFiles

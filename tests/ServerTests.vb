@@ -22,14 +22,6 @@ Public Class RegServerFixture
         WaitFor("listening")
     End Sub
 
-    Public Shared Sub WaitUntil(done As Func(Of Boolean))
-        Dim until As DateTime = Now.AddSeconds(10)
-        Do Until done() OrElse Now > until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     ''' <summary>Waits until the server has printed the text.</summary>
     Public Sub WaitFor(text As String)
         WaitUntil(Function() Printed().Contains(text))
@@ -44,6 +36,7 @@ Public Class RegServerFixture
 
     Public Sub Dispose() Implements IDisposable.Dispose
         server.Kill()
+        server.WaitForExit()
     End Sub
 End Class
 
@@ -91,7 +84,7 @@ Public Class ServerTests
         Dim asyncResult() As String = Nothing
         AddHandler reg.RegisterProductCompleted, Sub(s, e) asyncResult = e.Result
         reg.RegisterProductAsync("4711", "1.0", "FIRMA", "MS", "HD", "Max", "")
-        RegServerFixture.WaitUntil(Function() asyncResult IsNot Nothing)
+        WaitUntil(Function() asyncResult IsNot Nothing)
         reg.FunctionStartAsync("4711", "1.0", "FIRMA", "Export")
         server.WaitFor("FunctionStart(AppID=4711, AppVersion=1.0, Customername=FIRMA, Functionname=Export)")
         Assert.Equal({"REFUSED", "", cause}, asyncResult)
