@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' Drives the modal dialogs a test opens: each step waits until the top open form is the one it
 ''' expects, then runs on it (posted, so that a dialog it opens does not block the next step).
-''' After 15 s without a match every open form is closed, so a test fails instead of waiting.
+''' After 15 s without a step every open form is closed, so a test fails instead of waiting.
 ''' </summary>
 Friend Module Dialogs
 
@@ -35,13 +35,11 @@ Friend Module Dialogs
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
-                                   If queue.Count = 0 Then
-                                       timer.Stop()
-                                   ElseIf top IsNot Nothing AndAlso queue.Peek()(top) Then
+                                   If top IsNot Nothing AndAlso queue.Count > 0 AndAlso queue.Peek()(top) Then
                                        queue.Dequeue()
                                        started = Now
                                    ElseIf (Now - started).TotalSeconds > 15 Then
-                                       timer.Stop()
+                                       started = Now
                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                            f.Close()
                                        Next

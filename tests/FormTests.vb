@@ -48,14 +48,13 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Dialog_OfflineCopiesRequest_NoCloses()
+    Public Sub Dialog_PrefilledFromRequest_OfflineCopiesIt_NoCloses()
+        Dim file As String = CodeFile()
+        IO.File.WriteAllText(Path.Combine(Path.GetDirectoryName(file), "REG_app.TORTERIOCod"), "Name: FIRMA" & vbCrLf & "'Anwender: Max" & vbCrLf & "'eMail: max@firma.example" & vbCrLf & "'Tel.: 0123" & vbCrLf)
         Dim copied As String = ""
         Dim closed As Boolean = False
-        Assert.Null(Drive(Function() F_Message.doWebregister("4711", "App", "Firma", "1.0", "MS: 11;HD: 22", CodeFile(), "MS", "HD", False, False),
-                          OnForm(Of F_Message)(Sub(f)
-                                                   f.txt_name.Text = "Max"
-                                                   CType(f.Controls("cmd_CopyClipboard"), Button).PerformClick()
-                                               End Sub),
+        Assert.Null(Drive(Function() F_Message.doWebregister("4711", "App", "", "1.0", "MS: 11;HD: 22", file, "MS", "HD", False, False),
+                          OnForm(Of F_Message)(Sub(f) CType(f.Controls("cmd_CopyClipboard"), Button).PerformClick()),
                           OnMsgBox(Function(text) "OK"),
                           OnForm(Of F_Message)(Sub(f)
                                                    copied = Clipboard.GetText()
@@ -65,7 +64,7 @@ Public Class FormTests
                                                End Sub),
                           OnMsgBox(Function(text) "No")))
         Assert.True(closed)
-        Assert.Contains("APPID: 4711" & vbCrLf & "APPVERS: 1.0" & vbCrLf & "USERNAME: Max", copied)
+        Assert.Contains("APPID: 4711" & vbCrLf & "APPVERS: 1.0" & vbCrLf & "USERNAME: Max" & vbCrLf & "EMAIL: max@firma.example" & vbCrLf & "TEL: 0123" & vbCrLf & "COMPANY: FIRMA", copied)
         Assert.EndsWith("MS: 11" & vbCrLf & "HD: 22", copied)
     End Sub
 

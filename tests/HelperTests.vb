@@ -38,4 +38,28 @@ Public Class HelperTests
         Assert.False(Fernwartung.DownloadFernwartung(dir, "other.exe", "file:///nonexistent/tool.b64"))
     End Sub
 
+    <Fact>
+    Public Sub StartFernwartung_StartsExistingTool()
+        Dim dir As String = NewFolder()
+        Dim tool As String = Path.Combine(dir, "fvw.sh")
+        IO.File.WriteAllText(tool, "#!/bin/sh" & vbLf & "touch '" & dir & "/started'" & vbLf)
+        Process.Start("chmod", "+x " & tool).WaitForExit()
+        Drive(Function()
+                  Fernwartung.StartFernwartung(dir, "fvw.sh")
+                  WaitUntil(Function() IO.File.Exists(Path.Combine(dir, "started")), 5)
+                  Return True
+              End Function)
+        Assert.True(IO.File.Exists(Path.Combine(dir, "started")))
+    End Sub
+
+    <Fact>
+    Public Sub GetWebClient_UsesSystemProxyWithUserCredentials()
+        Dim file As String = Path.Combine(NewFolder(), "page.txt")
+        IO.File.WriteAllText(file, "Inhalt")
+        Using client As Net.WebClient = SplashScreen.GetWebClient()
+            Assert.Same(Net.CredentialCache.DefaultCredentials, client.Proxy.Credentials)
+            Assert.Equal("Inhalt", client.DownloadString(New Uri(file).AbsoluteUri))
+        End Using
+    End Sub
+
 End Class
