@@ -40,7 +40,7 @@ Public Class FileHelper
         If byteOrderMark(0) = &HEF AndAlso byteOrderMark(1) = &HBB AndAlso byteOrderMark(2) = &HBF Then Return Encoding.UTF8
         If byteOrderMark(0) = &HFF AndAlso byteOrderMark(1) = &HFE Then Return Encoding.Unicode
         If byteOrderMark(0) = &HFE AndAlso byteOrderMark(1) = &HFF Then Return Encoding.BigEndianUnicode
-        If byteOrderMark(0) = 0 AndAlso byteOrderMark(1) = 0 AndAlso byteOrderMark(2) = &HFE AndAlso byteOrderMark(3) = &HFF Then Return Encoding.UTF32
+        If byteOrderMark(0) = 0 AndAlso byteOrderMark(1) = 0 AndAlso byteOrderMark(2) = &HFE AndAlso byteOrderMark(3) = &HFF Then Return New UTF32Encoding(True, True)
 
         Return Nothing
     End Function

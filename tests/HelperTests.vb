@@ -8,6 +8,8 @@ Public Class HelperTests
         Dim file As String = Path.GetTempFileName()
         IO.File.WriteAllBytes(file, New Byte() {&HFF, &HFE, &H41, 0})
         Assert.Equal(Encoding.Unicode, FileHelper.GetEncoding(file))
+        IO.File.WriteAllBytes(file, New Byte() {0, 0, &HFE, &HFF, 0, 0, 0, &H41})
+        Assert.Equal("utf-32BE", FileHelper.GetEncoding(file).WebName)
         IO.File.WriteAllBytes(file, Encoding.UTF8.GetBytes("Grüße"))
         Assert.Equal(Encoding.UTF8.WebName, FileHelper.GetEncoding(file).WebName)
         IO.File.WriteAllBytes(file, Encoding.GetEncoding("iso-8859-1").GetBytes("Grüße"))
