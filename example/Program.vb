@@ -36,9 +36,6 @@ Module Program
             Dim codeVals As String = "Rechner: " & Environment.MachineName & ";Benutzer: " & Environment.UserName
             info = F_Message.doWebregister(AppID, AppName, "", AppVersion, codeVals, codeFile, Environment.MachineName, "", False, False)
             Console.WriteLine("Aktivierung: " & If(info Is Nothing, "ohne Code", "Code OK: " & info.CodeOK))
-            ' Mono would finalize the closed dialog at exit, after GDI+ is gone, and crash there.
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
         End If
         Call New WebRegister_online.Reg().AppStart(AppID, AppVersion, AppName)
         Console.WriteLine("AppStart gemeldet")

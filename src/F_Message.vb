@@ -144,7 +144,9 @@ Public Class F_Message
         Else
             frm.ActivateSilent()
         End If
-        Return frm.CodeInfo
+        Dim result As CodeInfo = frm.CodeInfo
+        frm.Dispose()
+        Return result
     End Function
     Public Function TORTERIO_Register(ByVal regnumbers As String, AppName As String, ByRef Appnumber As String, ByRef Version As String, ByRef Regname As String, InfoName As String, ByRef Schutz As String, ByRef extComments As String, MS_Num As String, HDNum As String, Code As String, Silent As Boolean) As CodeInfo
         Dim newCodeinfo As New CodeInfo("", "", "")
