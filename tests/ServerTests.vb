@@ -55,7 +55,9 @@ Public Class ServerTests
         Dim extensions() As String
         Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(file)
             Dim report As String = New StreamReader(zip.Entries.First(Function(e) e.FileName.EndsWith(".xml")).OpenReader()).ReadToEnd()
-            Assert.Equal("Message", Xml.Linq.XDocument.Parse(report).Root.Name.LocalName)
+            Dim root As Xml.Linq.XElement = Xml.Linq.XDocument.Parse(report).Root
+            Assert.Equal("Message", root.Name.LocalName)
+            Assert.Equal(IO.File.GetLastWriteTime(GetType(F_Message).Assembly.Location).ToString(Registration.Registration.DateFormat), root.Descendants().Single(Function(e) e.Name.LocalName = "AppModuleDate").Value)
             extensions = zip.Entries.Select(Function(e) Path.GetExtension(e.FileName)).OrderBy(Function(n) n).ToArray()
         End Using
         IO.File.Delete(file)

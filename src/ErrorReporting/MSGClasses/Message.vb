@@ -24,9 +24,9 @@ Namespace ErrorReporting.MSGClasses
 			Me.name = My.Application.Info.AssemblyName
 			Me.version = My.Application.Info.Version.ToString
 
-            Me.AppExeDate = System.IO.File.GetLastWriteTime(My.Application.Info.AssemblyName).ToString(Registration.Registration.DateFormat)
+            Me.AppExeDate = System.IO.File.GetLastWriteTime(If(Reflection.Assembly.GetEntryAssembly, Reflection.Assembly.GetCallingAssembly).Location).ToString(Registration.Registration.DateFormat)
             Me.AppModule = Reflection.Assembly.GetCallingAssembly.FullName
-            Me.AppModuleDate = System.IO.File.GetLastWriteTime(System.Reflection.Assembly.GetCallingAssembly.FullName).ToString(Registration.Registration.DateFormat)
+            Me.AppModuleDate = System.IO.File.GetLastWriteTime(System.Reflection.Assembly.GetCallingAssembly.Location).ToString(Registration.Registration.DateFormat)
             Me.InstallPath = My.Application.Info.DirectoryPath
 
 			Dim lM As New List(Of String)
