@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Drives the modal dialogs a test opens: each step waits until the top open form is the one it
 ''' expects, then runs on it (posted, so that a dialog it opens does not block the next step).

@@ -1,7 +1,3 @@
-Imports System.Windows.Forms
-Imports TORTERIO.RegUpdate
-Imports TORTERIO.RegUpdate.ErrorReporting
-
 Public Class FormTests
 
     Public Sub New()

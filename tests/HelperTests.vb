@@ -1,6 +1,3 @@
-Imports System.Text
-Imports TORTERIO.RegUpdate
-
 Public Class HelperTests
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports TORTERIO.RegUpdate
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class RegistrationTests

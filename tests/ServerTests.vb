@@ -1,6 +1,3 @@
-Imports System.Windows.Forms
-Imports TORTERIO.RegUpdate
-
 ''' <summary>Starts stubs/RegServer on the port and with the credentials of App.config.</summary>
 Public Class RegServerFixture
     Implements IDisposable

@@ -1,6 +1,3 @@
-Imports System.Windows.Forms
-Imports TORTERIO.RegUpdate
-
 Public Class SplashTests
 
     <Fact>
