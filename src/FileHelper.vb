@@ -38,6 +38,7 @@ Public Class FileHelper
         ' Analyze the BOM
         If byteOrderMark(0) = &H2B AndAlso byteOrderMark(1) = &H2F AndAlso byteOrderMark(2) = &H76 Then Return Encoding.UTF7
         If byteOrderMark(0) = &HEF AndAlso byteOrderMark(1) = &HBB AndAlso byteOrderMark(2) = &HBF Then Return Encoding.UTF8
+        If byteOrderMark(0) = &HFF AndAlso byteOrderMark(1) = &HFE AndAlso byteOrderMark(2) = 0 AndAlso byteOrderMark(3) = 0 Then Return Encoding.UTF32
         If byteOrderMark(0) = &HFF AndAlso byteOrderMark(1) = &HFE Then Return Encoding.Unicode
         If byteOrderMark(0) = &HFE AndAlso byteOrderMark(1) = &HFF Then Return Encoding.BigEndianUnicode
         If byteOrderMark(0) = 0 AndAlso byteOrderMark(1) = 0 AndAlso byteOrderMark(2) = &HFE AndAlso byteOrderMark(3) = &HFF Then Return New UTF32Encoding(True, True)

@@ -64,6 +64,9 @@ Public Class ServerTests
     <Fact>
     Public Sub SendErrorMessage_UploadsReport_WithScreenshotWhenAsked()
         ErrorReporting.ErrorReporting.SendErrorMessage(False, New InvalidOperationException("kaputt"), "Kunde", , "App", True)
+        ' The report's XML file is closed once the report is sent.
+        Dim openReports As Process = Process.Start(New ProcessStartInfo("find", "/proc/" & Process.GetCurrentProcess().Id & "/fd -lname *.tmp.xml*") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Assert.Equal("", openReports.StandardOutput.ReadToEnd())
         Assert.Equal({".jpg", ".xml"}, LandedZip())
         Drive(Function()
                   ErrorReporting.ErrorReporting.SendErrorMessage(True, New InvalidOperationException("kaputt"), "Kunde", , "App", False)

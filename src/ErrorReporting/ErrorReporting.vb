@@ -20,21 +20,24 @@ Namespace ErrorReporting
 			Dim msginfoPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, System.IO.Path.GetTempFileName + ".xml")
 			Dim screenshotPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, System.IO.Path.GetTempFileName + ".jpg")
 			Dim ZipPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, System.IO.Path.GetTempFileName + ".zip")
-			Dim x As New System.IO.FileStream(msginfoPath, System.IO.FileMode.Create)
-			Dim xs As New System.Xml.Serialization.XmlSerializer(GetType(MSGClasses.Message), "Message")
-			xs.Serialize(x, msginfo)
+			Using x As New System.IO.FileStream(msginfoPath, System.IO.FileMode.Create)
+				Dim xs As New System.Xml.Serialization.XmlSerializer(GetType(MSGClasses.Message), "Message")
+				xs.Serialize(x, msginfo)
+			End Using
 
             If SendScreenshot Then
-				Dim bmp As System.Drawing.Bitmap = GetScreenshot()
-				bmp.Save(screenshotPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+				Using bmp As System.Drawing.Bitmap = GetScreenshot()
+					bmp.Save(screenshotPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+				End Using
 			End If
 
-			Dim zip As New Ionic.Zip.ZipFile(ZipPath)
-			zip.AddFile(msginfoPath, "")
-            If SendScreenshot Then zip.AddFile(screenshotPath, "")
+			Using zip As New Ionic.Zip.ZipFile(ZipPath)
+				zip.AddFile(msginfoPath, "")
+				If SendScreenshot Then zip.AddFile(screenshotPath, "")
 
-            zip.FlattenFoldersOnExtract = True
-			zip.Save(ZipPath)
+				zip.FlattenFoldersOnExtract = True
+				zip.Save(ZipPath)
+			End Using
 
 			' The upload name follows the pattern name_yyyyMMdd_HHmmss.zip in local time, so two
 			' reports within one second get the same name.
@@ -54,13 +57,19 @@ Namespace ErrorReporting
                 ' UploadFile throws on network or HTTP failure, and nothing here catches it.
                 wclient.UploadFile(My.Settings.as_UploadUrl & FTPFileName, "PUT", ZipPath)
             End If
+
+            ' Deletes the three files and the empty files GetTempFileName made, their paths without the extension.
+            For Each tmpPath As String In {msginfoPath, screenshotPath, ZipPath}
+                System.IO.File.Delete(tmpPath)
+                System.IO.File.Delete(System.IO.Path.ChangeExtension(tmpPath, Nothing))
+            Next
         End Sub
 
 		Private Function GetScreenshot() As Bitmap
 			' The bitmap is sized to the whole virtual desktop, which spans all monitors.
 			Dim bmp As New Bitmap(SystemInformation.VirtualScreen.Width, SystemInformation.VirtualScreen.Height)
 			Dim myGraphics As Graphics = Graphics.FromImage(bmp)
-			myGraphics.CopyFromScreen(SystemInformation.VirtualScreen.Left, 0, Nothing, Nothing, bmp.Size)
+			myGraphics.CopyFromScreen(SystemInformation.VirtualScreen.Left, SystemInformation.VirtualScreen.Top, Nothing, Nothing, bmp.Size)
 			myGraphics.Dispose()
 			Return bmp
 		End Function

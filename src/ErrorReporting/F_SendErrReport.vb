@@ -8,19 +8,20 @@ Namespace ErrorReporting
         Dim msg As MSGClasses.Message
 
         Public Shared Function Ask4Send(ByVal err As Exception, ByVal tmsg As MSGClasses.Message) As Boolean
-            Dim ES As New F_SendErrReport()
+            Using ES As New F_SendErrReport()
 
-            If err IsNot Nothing Then
-                ES.lbl_ErrorDetail.Text = err.Message
-            Else
-                ' Without an exception there is no detail text, so the Details toggle is hidden.
-                ES.chk_ShowDetail.Visible = False
-            End If
+                If err IsNot Nothing Then
+                    ES.lbl_ErrorDetail.Text = err.Message
+                Else
+                    ' Without an exception there is no detail text, so the Details toggle is hidden.
+                    ES.chk_ShowDetail.Visible = False
+                End If
 
-            ES.msg = tmsg
-            ES.ShowDialog()
+                ES.msg = tmsg
+                ES.ShowDialog()
 
-            Return ES.DoSend
+                Return ES.DoSend
+            End Using
         End Function
 
         Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

@@ -105,11 +105,12 @@ Namespace ErrorReporting.MSGClasses
                 ' TotalProcessorTime throws for processes this user may not query. The entry is
                 ' then kept without the time.
                 Try
-                    t = t & "ProcTime(s): " & pr.TotalProcessorTime.Seconds
+                    t = t & "ProcTime(s): " & pr.TotalProcessorTime.TotalSeconds
                 Catch ex As Exception
                 Finally
                 End Try
                 pl.Add(t)
+                pr.Dispose()
             Next
             Me.Processes = pl.ToArray
         End Sub
