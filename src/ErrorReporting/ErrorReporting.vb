@@ -51,18 +51,21 @@ Namespace ErrorReporting
 				DoSend = F_SendErrReport.Ask4Send(ex, msginfo)
 			End If
 
-            If DoSend Then
-                wclient.UseDefaultCredentials = False
-                wclient.Credentials = New System.Net.NetworkCredential(My.Settings.as_UploadUser, My.Settings.as_UploadPwd)
-                ' UploadFile throws on network or HTTP failure, and nothing here catches it.
-                wclient.UploadFile(My.Settings.as_UploadUrl & FTPFileName, "PUT", ZipPath)
-            End If
-
-            ' Deletes the three files and the empty files GetTempFileName made, their paths without the extension.
-            For Each tmpPath As String In {msginfoPath, screenshotPath, ZipPath}
-                System.IO.File.Delete(tmpPath)
-                System.IO.File.Delete(System.IO.Path.ChangeExtension(tmpPath, Nothing))
-            Next
+            Try
+                If DoSend Then
+                    wclient.UseDefaultCredentials = False
+                    wclient.Credentials = New System.Net.NetworkCredential(My.Settings.as_UploadUser, My.Settings.as_UploadPwd)
+                    ' UploadFile throws on network or HTTP failure, and nothing here catches it.
+                    wclient.UploadFile(My.Settings.as_UploadUrl & FTPFileName, "PUT", ZipPath)
+                End If
+            Finally
+                ' Deletes the three files and the empty files GetTempFileName made, their paths without the extension,
+                ' also when the upload fails.
+                For Each tmpPath As String In {msginfoPath, screenshotPath, ZipPath}
+                    System.IO.File.Delete(tmpPath)
+                    System.IO.File.Delete(System.IO.Path.ChangeExtension(tmpPath, Nothing))
+                Next
+            End Try
         End Sub
 
 		Private Function GetScreenshot() As Bitmap
