@@ -107,7 +107,6 @@ Namespace ErrorReporting.MSGClasses
                 Try
                     t = t & "ProcTime(s): " & pr.TotalProcessorTime.TotalSeconds
                 Catch ex As Exception
-                Finally
                 End Try
                 pl.Add(t)
                 pr.Dispose()
@@ -136,18 +135,18 @@ Namespace ErrorReporting.MSGClasses
         ''' </summary>
         Private Function exception2Str(ByVal ex As Exception, ByVal depth As Integer) As String
             Dim tstr As String = ""
-            tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) & ex.Message & vbCrLf
-            tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) & vbCrLf
-            tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) & ex.ToString & vbCrLf
-            tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) & "STACKTRACE" & vbCrLf
-            tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) & ex.StackTrace & vbCrLf
-            tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) & vbCrLf
+            tstr = tstr & New String(" "c, depth * 4) & ex.Message & vbCrLf
+            tstr = tstr & New String(" "c, depth * 4) & vbCrLf
+            tstr = tstr & New String(" "c, depth * 4) & ex.ToString & vbCrLf
+            tstr = tstr & New String(" "c, depth * 4) & "STACKTRACE" & vbCrLf
+            tstr = tstr & New String(" "c, depth * 4) & ex.StackTrace & vbCrLf
+            tstr = tstr & New String(" "c, depth * 4) & vbCrLf
             If ex.InnerException IsNot Nothing Then
-                tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) &
+                tstr = tstr & New String(" "c, depth * 4) &
                 "##############         INNER EXCEPTION       ###########################" & vbCrLf & vbCrLf
                 ' This level's prefix is added before the nested block's own, so a depth-2 block
                 ' reached from depth 1 starts with 4 + 8 spaces.
-                tstr = tstr & New String(" ".ToCharArray()(0), depth * 4) &
+                tstr = tstr & New String(" "c, depth * 4) &
                     exception2Str(ex.InnerException, depth + 1) & vbCrLf
             End If
             Return tstr
