@@ -279,7 +279,7 @@ Public Class F_Message
         MsgBox(My.Resources.msgCopyToClipboard)
     End Sub
 
-    Private Sub cmdTrial_Click(sender As Object, e As EventArgs) Handles cmdRequestCompanyID.Click
+    Private Sub cmdRequestCompanyID_Click(sender As Object, e As EventArgs) Handles cmdRequestCompanyID.Click
         Dim body As String = ""
         Dim MailTo As String = "register@vendor.example"
         body = MailTo & "?subject=" & My.Resources.eMailCompanyRequestSubject & txt_Application.Text & "(" & txt_AppID.Text & ")&body=" & My.Resources.eMailCompanyRequestBody
